@@ -459,7 +459,7 @@ ERR_H:
                 lblData(3).Text = .mstrDeviceClass
                 lblData(4).Text = .mstrPort
 
-                Call .GetLDN(tempdevice, tempLdn, tempIdx)
+                Call .GetLDN(tempLdn, tempdevice, tempIdx)
             End With
 
             cboLDN.Items.Clear()

@@ -819,7 +819,8 @@ ERR_Renamed:
     ''' Pulse times in boxes 4 and 5 must be from 0 to 255. A value out of range shows a message and
     ''' is reset to 100. Non-numeric text reads as 0 and passes.
     ''' </summary>
-    Private Sub txtData_Change(ByVal Index As Integer)
+    Private Sub txtData_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtData.TextChanged
+        Dim Index As Short = txtData.GetIndex(eventSender)
         Dim lngData As Long
 
         Select Case Index
