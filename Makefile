@@ -13,12 +13,12 @@ stubs:
 	$(MAKE) -C stubs/win32
 
 build: stubs
-	dotnet build -c $(CONFIG) tests/EasySetOPOSLD.Tests
+	dotnet build -c $(CONFIG) -nologo -v q -clp:ErrorsOnly tests/EasySetOPOSLD.Tests
 
 test: build
 	cd $(TESTS) && MONO_REGISTRY_PATH=$$(mktemp -d) xvfb-run -a -s "-screen 0 1280x1024x24" \
 		mono xunit.console.exe EasySetOPOSLD.Tests.dll -noshadow -appdomains denied -parallel none
 
 run: stubs
-	dotnet build -c $(CONFIG) src
+	dotnet build -c $(CONFIG) -nologo -v q -clp:ErrorsOnly src
 	mono $(EXE)

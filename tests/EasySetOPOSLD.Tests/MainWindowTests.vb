@@ -18,4 +18,23 @@ Public Class MainWindowTests
         Assert.Equal(ColorTranslator.FromOle(&H808080), Node(frm, "OtherLD").ForeColor)
     End Sub
 
+    <Fact>
+    Public Sub NVImageReportsTheMissingProgramAndPortRangeShowsItsWindow()
+        ResetRegistry()
+        Dim frm As RENRAVELFrm = MainWindow()
+        Dim title As String = Nothing
+
+        WithDialogs(Sub(f)
+                        title = f.Text
+                        f.DialogResult = DialogResult.OK
+                    End Sub, Sub() frm.cmdExecute(9).PerformClick())
+        Assert.Equal("EasySet NVImage", title)
+
+        frm.cmdExecute(7).Visible = True
+        frm.cmdExecute(7).PerformClick()
+        Assert.True(Forms.PortRangeFrm.Visible)
+        Assert.Equal(" Port Range ", Forms.PortRangeFrm.Text)
+        Forms.PortRangeFrm.Close()
+    End Sub
+
 End Class

@@ -98,7 +98,8 @@ Friend Module Program
                 Sub()
                     handled.RemoveWhere(Function(f) Not f.Visible)
                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                        If f.Visible AndAlso f.Modal AndAlso handled.Add(f) Then Answer(f)
+                        Dim dialog As Form = f
+                        If f.Visible AndAlso f.Modal AndAlso handled.Add(f) Then f.BeginInvoke(Sub() Answer(dialog))
                     Next
                 End Sub
             timer.Start()
@@ -117,6 +118,29 @@ Friend Module Program
                        Dialog(f)
                    End If
                End Sub
+    End Function
+
+    ''' <summary>
+    ''' Types Text into a box as a user does: the text, then the key release the forms listen to.
+    ''' </summary>
+    Friend Sub TypeInto(ByVal Box As TextBox, ByVal Text As String)
+        Box.Text = Text
+        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Keys.A)})
+    End Sub
+
+    ''' <summary>
+    ''' What Job writes to standard output, where the LineDisplay stand-in reports its calls.
+    ''' </summary>
+    Friend Function Output(ByVal Job As Action) As String
+        Dim saved As IO.TextWriter = Console.Out
+        Dim writer As New IO.StringWriter
+        Console.SetOut(writer)
+        Try
+            Job()
+        Finally
+            Console.SetOut(saved)
+        End Try
+        Return writer.ToString()
     End Function
 
 End Module
