@@ -24,6 +24,17 @@ Public Class DeviceJobTests
         Return frm.cboLDN.Items.Cast(Of String)().ToArray()
     End Function
 
+    ''' <summary>
+    ''' Clicks Button, types NewName into the rename dialog, clicks Change and answers Yes.
+    ''' </summary>
+    Private Shared Sub RenameWith(ByVal frm As RENRAVELFrm, ByVal Button As Short, ByVal NewName As String)
+        WithDialogs(Reply(DialogResult.Yes, Sub(f)
+                                                Dim rename As RenameFrm = DirectCast(f, RenameFrm)
+                                                TypeInto(rename.txtData, NewName)
+                                                rename.cmdExecute(0).PerformClick()
+                                            End Sub), Sub() frm.cmdExecute(Button).PerformClick())
+    End Sub
+
     <Fact>
     Public Sub SelectingShowsTheDetailsAndTheButtonsTheDeviceAllows()
         Dim frm As RENRAVELFrm = TwoDevices()
@@ -68,11 +79,7 @@ Public Class DeviceJobTests
     Public Sub RenameKeyMovesTheValuesAndLDNsToTheNewName()
         Dim frm As RENRAVELFrm = TwoDevices()
 
-        WithDialogs(Reply(DialogResult.Yes, Sub(f)
-                                                Dim rename As RenameFrm = DirectCast(f, RenameFrm)
-                                                TypeInto(rename.txtData, "Front")
-                                                rename.cmdExecute(0).PerformClick()
-                                            End Sub), Sub() frm.cmdExecute(3).PerformClick())
+        RenameWith(frm, 3, "Front")
 
         Assert.Equal({"a9s", "front"}, SubKeys().OrderBy(Function(s) s).ToArray())
         Assert.Equal("A10S", ReadValue("Front", "DeviceName"))
@@ -130,11 +137,7 @@ Public Class DeviceJobTests
     Public Sub RenameLDNKeepsItPointingAtTheDevice()
         Dim frm As RENRAVELFrm = TwoDevices()
 
-        WithDialogs(Reply(DialogResult.Yes, Sub(f)
-                                                Dim rename As RenameFrm = DirectCast(f, RenameFrm)
-                                                TypeInto(rename.txtData, "Till9")
-                                                rename.cmdExecute(0).PerformClick()
-                                            End Sub), Sub() frm.cmdExecute(6).PerformClick())
+        RenameWith(frm, 6, "Till9")
 
         Assert.Null(ReadValue("", "Till1"))
         Assert.Equal("a10s", CStr(ReadValue("", "Till9")).ToLower())
