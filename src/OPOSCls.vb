@@ -219,9 +219,9 @@ Friend Class OPOSCls
         Dim lngStrLen As Integer
         Dim strDeviceID As String
 
-        ' Two-call pattern: the first call, with length 0 and no buffer, returns the length
+        ' Two-call pattern: the first call, with length 0 and an empty buffer, returns the length
         ' needed. The second call fills a space-padded string of that length.
-        lngStrLen = modUsbSetup.PBUTIL_GetDeviceID(DriverClassGUID, Index, 0, Nothing)
+        lngStrLen = modUsbSetup.PBUTIL_GetDeviceID(DriverClassGUID, Index, 0, "")
         strDeviceID = Space$(lngStrLen)
         modUsbSetup.PBUTIL_GetDeviceID(DriverClassGUID, Index, lngStrLen, strDeviceID)
 

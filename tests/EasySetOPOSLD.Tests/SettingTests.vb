@@ -116,7 +116,10 @@ Public Class SettingTests
             Dim usb As SettingFrm = Settings("Usb")
             Assert.Equal({"USB001", "USB002"}, usb.cboData(0).Items.Cast(Of String)().ToArray())
             Assert.False(usb.cboData(1).Visible)
-            usb.Close()
+            usb.cboData(0).SelectedItem = "USB002"
+            usb.cmdExecute(1).PerformClick()
+            Assert.Equal("USB002", ReadValue("Usb", "Port"))
+            Assert.Equal("\\?\usb#vid_0483&pid_a036#2", ReadValue("Usb", "SymbolicLink"))
         Finally
             Environment.SetEnvironmentVariable("EASYSET_USB_DEVICES", Nothing)
         End Try
