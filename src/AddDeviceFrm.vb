@@ -52,8 +52,8 @@ Friend Class AddDeviceFrm
                             cboData(2).Items.Clear()
                             For i = 0 To lngNumDev - 1
                                 ' Names are built from the 1-based unit number, e.g. i = 0 gives
-                                ' "USB001" and i = 10 gives "USB011".
-                                If i < 10 Then
+                                ' "USB001" and i = 9 gives "USB010".
+                                If i < 9 Then
                                     strTmp = "USB00" & CStr(i + 1)
                                 Else
                                     strTmp = "USB0" & CStr(i + 1)
@@ -78,7 +78,7 @@ Friend Class AddDeviceFrm
                         If lngNumDev <> 0 And lngNumDev < 100 Then
                             cboData(2).Items.Clear()
                             For i = 0 To lngNumDev - 1
-                                If i < 10 Then
+                                If i < 9 Then
                                     strTmp = "USB00" & CStr(i + 1)
                                 Else
                                     strTmp = "USB0" & CStr(i + 1)
@@ -254,8 +254,10 @@ Friend Class AddDeviceFrm
 		iNumDev = 0
 		strTmp = ""
 		cboData(1).Items.Clear()
-		' This aligns the file list with the chosen device so that FileName names its .inf.
-		filList.SelectedIndex = cboData(0).SelectedIndex
+		' This aligns the file list with the chosen device's .inf, kept in cboData(3) at the same
+		' index, so that FileName names it even where a file gave no device name.
+		cboData(3).SelectedIndex = cboData(0).SelectedIndex
+		filList.SelectedIndex = filList.Items.IndexOf(Mid(cboData(3).Text, Len(My.Application.Info.DirectoryPath) + 2))
 		iNumDev = ReadCommunicationNumber((My.Application.Info.DirectoryPath & "\" & filList.FileName))
         ' The file-name prefix decides which readers fill the type list; for printers item 0 is
         ' serial, 1 USB and 2 network, and counts above the handled items add nothing.

@@ -48,11 +48,12 @@ Friend Module modUsbSetup
         Dim Reserved As Integer
     End Structure
 
+    <StructLayout(LayoutKind.Sequential, CharSet:=CharSet.Unicode)> _
     Public Structure SP_DEVICE_INTERFACE_DETAIL_DATA
         Dim cbSize As Integer
         ''' <summary>
-        ''' The path is held inline at a fixed 260 characters, so a longer device path does not
-        ''' fit.
+        ''' The path is held inline at a fixed 260 UTF-16 characters, as the wide-character detail
+        ''' function writes it, so a longer device path does not fit.
         ''' </summary>
         <MarshalAs(UnmanagedType.ByValArray, SizeConst:=260)> _
         <VBFixedString(260)> _
@@ -70,7 +71,7 @@ Friend Module modUsbSetup
 
     '  Function to return a list of devices from a remote or local computer.
     '  --------------------------------------------------------------------
-    Public Declare Function SetupDiGetClassDevsEx Lib "setupapi.dll" Alias "SetupDiGetClassDevsExA" (ByVal ClassGuid As Guid, ByVal Enumerator As String, ByVal hwndParent As Integer, ByVal Flags As Integer, ByVal DeviceInfoSet As Integer, ByVal MachineName As String, ByVal Reserved As Integer) As Integer
+    Public Declare Function SetupDiGetClassDevsEx Lib "setupapi.dll" Alias "SetupDiGetClassDevsExA" (ByRef ClassGuid As Guid, ByVal Enumerator As String, ByVal hwndParent As Integer, ByVal Flags As Integer, ByVal DeviceInfoSet As Integer, ByVal MachineName As String, ByVal Reserved As Integer) As Integer
 
     ' Function to get a Device Info element
     Public Declare Function SetupDiEnumDeviceInfo Lib "setupapi.dll" (ByVal DeviceInfoSet As Integer, ByVal MemberIndex As UInteger, ByRef DeviceInfoData As SP_DEVINFO_DATA) As Boolean
@@ -192,10 +193,10 @@ Friend Module modUsbSetup
         Dim Data2 As Short
         Dim Data3 As Short
         ''' <summary>
-        ''' VBFixedArray(7) gives bounds 0 to 7, eight bytes. The field stays Nothing until the
-        ''' array is allocated.
+        ''' VBFixedArray(7) gives bounds 0 to 7, eight bytes, marshalled inline. The field stays
+        ''' Nothing until the array is allocated.
         ''' </summary>
-        <VBFixedArray(7)> Dim Data4() As Byte
+        <MarshalAs(UnmanagedType.ByValArray, SizeConst:=8)> <VBFixedArray(7)> Dim Data4() As Byte
     End Structure
 
     Public Structure SP_DEVINFO_LIST_DETAIL_DATA

@@ -169,7 +169,8 @@ Friend Class OPOSCls
                 lngRet = modUsbSetup.SetupDiEnumDeviceInterfaces(hHandle, Nothing, usbClassInfo, lngMemberIndex, deviceInfo)
                 blnRet = CBool(lngRet)
                 If blnRet = False Then
-                    MsgBox(Err.LastDllError.ToString)
+                    ' ERROR_NO_MORE_ITEMS is the normal end of the list; only another error is shown.
+                    If Err.LastDllError <> modUsbSetup.SetupErrors.ERROR_NO_MORE_ITEMS Then MsgBox(Err.LastDllError.ToString)
                 Else
                     With sipDetailedData
                         ' The first call has no output buffer and only reports the required size
@@ -177,9 +178,10 @@ Friend Class OPOSCls
                         ' call, which fills DevicePath.
                         lngRet = modUsbSetup.SetupDiGetDeviceInterfaceDetail(hHandle, deviceInfo, Nothing, .cbSize, lngDevicePathLen, Nothing)
                         objBufferSize = lngDevicePathLen
-                        ' cbSize describes the structure header, not the buffer, so it is set to a
-                        ' fixed value. The real buffer length goes in objBufferSize.
-                        .cbSize = 5
+                        ' cbSize describes the structure header of the wide-character function, not
+                        ' the buffer: 6 bytes, or 8 in a 64-bit process. The real buffer length goes
+                        ' in objBufferSize.
+                        .cbSize = IIf(IntPtr.Size = 8, 8, 6)
                         lngDevicePathLen = 0
                         lngRet = modUsbSetup.SetupDiGetDeviceInterfaceDetail(hHandle, deviceInfo, sipDetailedData, objBufferSize, lngDevicePathLen, Nothing)
                     End With
@@ -322,8 +324,8 @@ Friend Class OPOSCls
                 strDevID = CStr(obj.Item("DeviceID"))
                 strUsb = obj.Path.ToString
                 If InStr(strUsb, "USB\\", CompareMethod.Text) <> 0 Then
-                    If InStr(strDevID, "USB\\VID_0483&PID_A036", CompareMethod.Text) <> 0 Or InStr(strDevID, "USB\\VID_0483&PID_A049", CompareMethod.Text) <> 0 _
-                        Or InStr(strDevID, "USB\\VID_0483&PID_A319", CompareMethod.Text) <> 0 Or InStr(strDevID, "USB\\VID_067B&PID_2305", CompareMethod.Text) <> 0 Then
+                    If InStr(strDevID, "USB\VID_0483&PID_A036", CompareMethod.Text) <> 0 Or InStr(strDevID, "USB\VID_0483&PID_A049", CompareMethod.Text) <> 0 _
+                        Or InStr(strDevID, "USB\VID_0483&PID_A319", CompareMethod.Text) <> 0 Or InStr(strDevID, "USB\VID_067B&PID_2305", CompareMethod.Text) <> 0 Then
                         i += 1
                     End If
                 End If
@@ -349,8 +351,8 @@ Friend Class OPOSCls
         Clear()
 
         ' Takes the last character of strDeviceType as the source type. For example, "xxxU" gives
-        ' "U". Mid$ needs a start of at least 1, so strDeviceType must not be empty.
-        Select Case Mid$(strDeviceType, Len(strDeviceType), Len(strDeviceType))
+        ' "U", and an empty strDeviceType matches no source.
+        Select Case Right$(strDeviceType, 1)
             Case "S"
                 '//デバイス(S)読込
                 mstrKeyName = ReadDeviceNameS(strFileName)
@@ -650,6 +652,9 @@ Friend Class OPOSCls
         '//サブキーを取得
         strSubKey = GetRegSubKey(mstrDeviceClass)
         If strSubKey = "" Then Exit Sub
+        ' A name already taken becomes its first free "_n" name here, so that the logical device
+        ' names below and the key that Save writes get the same name.
+        Call GetSubKeyName(mstrDeviceClass, strKeyName, True)
 
         '*** LogicalDeviceNameの書き換え ***
         '//レジストリ値を全て取得
@@ -679,8 +684,7 @@ Friend Class OPOSCls
         '//KeyName保存
         mstrKeyName = strKeyName
 
-        ' Save(True) may add a "_n" suffix if the new name already exists. mstrKeyName then holds
-        ' the suffixed name.
+        ' strKeyName is already free, so Save(True) writes the key under that name.
         Call Save(True)
 
     End Sub
@@ -763,7 +767,7 @@ Friend Class OPOSCls
         SetPort(strSubKeyName, mstrPort)                         '//Port
 
         '//U対応
-        If Mid$(mstrDeviceName, Len(mstrDeviceName), 1) = "U" Then
+        If Right$(mstrDeviceName, 1) = "U" Then
             SetVid(strSubKeyName, mstrVid)                       '//Vid
             SetPid(strSubKeyName, mstrPid)                       '//Pid
             SetSymbolicLink(strSubKeyName, mstrSymbolicLink)

@@ -226,7 +226,7 @@ ERR_H:
         Dim regValue As Object
         Dim tempIdx As Short
         Dim tempNode As TreeNode
-        Dim VERSION As Object
+        Dim VERSION As Object = "RENRAVEL OPOS Setup Version " & My.Application.Info.Version.ToString(3)
 
 
         ESC.Value = Chr(27)
@@ -302,7 +302,7 @@ ERR_H:
         Dim tempIdx As Short
         Dim tempSubIdx As Short
         Dim tempFindNode, tempNode As TreeNode
-        Dim VERSION As Object
+        Dim VERSION As Object = "RENRAVEL OPOS Setup Version " & My.Application.Info.Version.ToString(3)
 
 
         ESC.Value = Chr(27)
@@ -488,10 +488,13 @@ ERR_H:
             End If
 
             ' Option Compare Text makes these matches case-insensitive. Models in this list keep
-            ' the LDN buttons. Any other device name leaves only Remove Device, Device Setup and
-            ' Rename Key enabled, and greys its name and description.
+            ' the LDN buttons and the designer's colours. Any other device name leaves only Remove
+            ' Device, Device Setup and Rename Key enabled, and greys its name and description.
             Select Case gobjOPOS.mstrDeviceName
                 Case "ECP500S", "ECP500P", "ECP500U", "A9S", "A9P", "A9U", "A10S", "A10P", "A10U", "A10PLUSS", "A10PLUSP", "A10PLUSU", "MINIOS", "MINIOP", "MINIOU", "A8S", "A8U", "A8N", "A7S", "A7U", "A7N", "StandardCashS", "StandardCashP", "StandardCashU", "StandardCashN", "StandardCashG", "PB_POS01/02S", "Z-6170S", "ZEBEXS", "LPU237S", "EasySet"
+                    lblData(0).ForeColor = Color.Blue
+                    lblData(1).ForeColor = Color.Blue
+                    cboLDN.ForeColor = Color.Red
                 Case Else
                     cmdExecute(0).Enabled = False
                     cmdExecute(1).Enabled = True

@@ -332,9 +332,9 @@ Friend Class SettingFrm
 
         With gobjOPOS
             .mstrPort = GetPort()
-            ' Only the last character of the port name is read. "USB012" gives 2, "COM10" gives 0
-            ' and "TCP9100" gives 0. A port that does not end in a digit makes CShort throw.
-            lngCOPort = CShort(Microsoft.VisualBasic.Right(.mstrPort, 1))
+            ' The number after the three-letter prefix is read. "USB012" gives 12, "COM10" gives 10
+            ' and "TCP9100" gives 9100; a port with no number, or an empty one, gives 0.
+            lngCOPort = Val(Mid(.mstrPort, 4))
 
             If lngCOPort >= 0 Then
                 ' GetSymbolicLink takes a zero-based index, so port 1 asks for device 0.
@@ -476,7 +476,7 @@ ERR_Renamed:
     Private Function GetSymbolicLink(ByVal Index As Integer) As String
         Dim lngDeviceNo As Integer
 
-        If Microsoft.VisualBasic.Mid(gobjOPOS.mstrDeviceName, Microsoft.VisualBasic.Len(gobjOPOS.mstrDeviceName), 1) = "U" Then
+        If Microsoft.VisualBasic.Right(gobjOPOS.mstrDeviceName, 1) = "U" Then
             lngDeviceNo = gobjOPOS.NumberofDevicesV3(gobjOPOS.mstrDriverClassGUID)
 
             If lngDeviceNo Then
@@ -538,7 +538,7 @@ ERR_Renamed:
                 Case 10 : cboData(1).Text = "115200 bps"
             End Select
         ElseIf Mid(gobjOPOS.mstrPort, 1, 4) = "GPIO" Then
-            cboData(1).Items.Add("9600 bps")
+            cboData(1).Text = "9600 bps"
         End If
 
         Exit Sub
@@ -869,7 +869,8 @@ ERR_Renamed:
             VFD.ReleaseDevice()
             VFD.Close()
         Else
-            VFD.CheckHealth(0)
+            ' Level 1 is the internal check; OPOS health-check levels run from 1 to 3.
+            VFD.CheckHealth(1)
 
             MsgBox("ClearText()")
             VFD.ClearText()

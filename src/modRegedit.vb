@@ -38,6 +38,7 @@ Module modRegedit
     Private Const ERROR_BADKEY As Short = 1010&
     Private Const ERROR_REGISTRY_CORRUPT As Short = 1015&
     Private Const ERROR_DLL_INIT_FAILED As Short = 1114&
+    Private Const ERROR_UNSUPPORTED_TYPE As Short = 1630
 
     Private Const REG_CREATED_NEW_KEY As Integer = &H1
     Private Const REG_OPENED_EXISTING_KEY As Integer = &H2
@@ -53,11 +54,11 @@ Module modRegedit
     Public strSelNodeName As String
 
     '*** 取得根鍵下的所有子項目鍵名.
-    Private Declare Function RegQueryInfoKey Lib "advapi32.dll" Alias "RegQueryInfoKeyA" (ByVal hKey As Integer, ByVal lpClass As String, ByRef lpcbClass As Integer, ByRef lpReserved As Integer, ByRef lpcSubKeys As Integer, ByRef lpcbMaxSubKeyLen As Integer, ByRef lpcbMaxClassLen As Integer, ByRef lpcValues As Integer, ByRef lpcbMaxValueNameLen As Integer, ByRef lpcbMaxValueLen As Integer, ByRef lpcbSecurityDescriptor As Integer, ByRef lpftLastWriteTime As Integer) As Integer
+    Private Declare Function RegQueryInfoKey Lib "advapi32.dll" Alias "RegQueryInfoKeyA" (ByVal hKey As Integer, ByVal lpClass As String, ByRef lpcbClass As Integer, ByVal lpReserved As Integer, ByRef lpcSubKeys As Integer, ByRef lpcbMaxSubKeyLen As Integer, ByRef lpcbMaxClassLen As Integer, ByRef lpcValues As Integer, ByRef lpcbMaxValueNameLen As Integer, ByRef lpcbMaxValueLen As Integer, ByRef lpcbSecurityDescriptor As Integer, ByRef lpftLastWriteTime As FILETIME) As Integer
 
     '*** 枚舉出指定的根鍵下的所有子項目鍵名.
     Private Declare Function RegEnumKeyEx Lib "advapi32.dll" Alias "RegEnumKeyExA" (ByVal hKey As Integer, ByVal dwIndex As Integer, ByVal lpName As String, ByRef lpcbName As Integer, ByVal lpReserved As Integer, ByVal lpClass As String, ByRef lpcbClass As Integer, ByRef lpftLastWriteTime As FILETIME) As Integer
-    Private Declare Function RegEnumValue Lib "advapi32.dll" Alias "RegEnumValueA" (ByVal hKey As Integer, ByVal dwIndex As Integer, ByVal lpValueName As String, ByRef lpcbValueName As Integer, ByVal lpReserved As Integer, ByRef lpType As Integer, ByRef lpData As Byte, ByRef lpcbData As Integer) As Integer
+    Private Declare Function RegEnumValue Lib "advapi32.dll" Alias "RegEnumValueA" (ByVal hKey As Integer, ByVal dwIndex As Integer, ByVal lpValueName As String, ByRef lpcbValueName As Integer, ByVal lpReserved As Integer, ByRef lpType As Integer, ByVal lpData As IntPtr, ByRef lpcbData As Integer) As Integer
 
     '*** 刪除子項目鍵值.
     Private Declare Function RegDeleteValue Lib "advapi32.dll" Alias "RegDeleteValueA" (ByVal hKey As Integer, ByVal lpValueName As String) As Integer
@@ -72,9 +73,14 @@ Module modRegedit
     ''' them is in bytes, not characters.
     ''' </summary>
     Private Declare Function RegQueryValueEx Lib "advapi32.dll" Alias "RegQueryValueExA" (ByVal hKey As Integer, ByVal lpValueName As String, ByVal lpReserved As Integer, ByRef lpType As Integer, ByRef lpData As String, ByRef lpcbData As Integer) As Integer
+    '*** Binary data goes to the bytes from lpData on, and a DWORD to the Integer itself.
+    Private Declare Function RegQueryValueEx Lib "advapi32.dll" Alias "RegQueryValueExA" (ByVal hKey As Integer, ByVal lpValueName As String, ByVal lpReserved As Integer, ByRef lpType As Integer, ByRef lpData As Byte, ByRef lpcbData As Integer) As Integer
+    Private Declare Function RegQueryValueEx Lib "advapi32.dll" Alias "RegQueryValueExA" (ByVal hKey As Integer, ByVal lpValueName As String, ByVal lpReserved As Integer, ByRef lpType As Integer, ByRef lpData As Integer, ByRef lpcbData As Integer) As Integer
 
     '*** 讀寫元素鍵值.
     Private Declare Function RegSetValueEx Lib "advapi32.dll" Alias "RegSetValueExA" (ByVal hKey As Integer, ByVal lpValueName As String, ByVal Reserved As Integer, ByVal dwType As Integer, ByRef lpData As String, ByVal cbData As Integer) As Integer
+    Private Declare Function RegSetValueEx Lib "advapi32.dll" Alias "RegSetValueExA" (ByVal hKey As Integer, ByVal lpValueName As String, ByVal Reserved As Integer, ByVal dwType As Integer, ByRef lpData As Byte, ByVal cbData As Integer) As Integer
+    Private Declare Function RegSetValueEx Lib "advapi32.dll" Alias "RegSetValueExA" (ByVal hKey As Integer, ByVal lpValueName As String, ByVal Reserved As Integer, ByVal dwType As Integer, ByRef lpData As Integer, ByVal cbData As Integer) As Integer
     '*** 關閉鍵句柄.
     Private Declare Function RegCloseKey Lib "advapi32.dll" (ByVal hKey As Integer) As Integer
     Private Declare Function RegCreateKey Lib "advapi32.dll" Alias "RegCreateKeyA" (ByVal hKey As Integer, ByVal lpSubKey As String, ByRef phkResult As Integer) As Integer
@@ -115,7 +121,7 @@ Module modRegedit
         Dim lpcbMaxClassLen As Integer = 0
         Dim lpcbMaxValueLen As Integer = 0
         Dim lpcbSecurityDescriptor As Integer = 0
-        Dim lpftLastWriteTime As Integer = 0
+        Dim lpftLastWriteTime As FILETIME
 
         lReturn = RegQueryInfoKey(lngKeyHandle, strTemp, lpcbClass, _
                                   lpReserved, lpcSubKeys, _
@@ -148,7 +154,8 @@ Module modRegedit
             lngValueNameSize = lngValueNameLen + 1
             strBuffer = New String(Chr(0), 1024)
 
-            lReturn = RegEnumValue(lngKeyHandle, lngIndex, strBuffer, lngValueNameSize, 0, lngValueType, 0, lngBufSize)
+            ' No data buffer is passed, so the call only sets lngBufSize to the value's data size.
+            lReturn = RegEnumValue(lngKeyHandle, lngIndex, strBuffer, lngValueNameSize, 0, lngValueType, IntPtr.Zero, lngBufSize)
             If lReturn <> 0 Then
                 If lReturn = 234 Then Resume Next
                 GoTo MyEnd
@@ -381,6 +388,7 @@ MyEnd:
         ' 
         DeleteRegValue = 0
 
+        RegCloseKey(lngKeyHandle)
         Exit Function
 
 MyEnd:
@@ -388,6 +396,8 @@ MyEnd:
         ' Return error value:
         ' 
         DeleteRegValue = lReturn
+
+        RegCloseKey(lngKeyHandle)
 
     End Function
 
@@ -402,6 +412,7 @@ MyEnd:
         ' Open the key:
         ' 
         lReturn = OpenRegKey(RootKeyName, SubKeyName, lngKeyHandle)
+        RegCloseKey(lngKeyHandle)
 
         Select Case RootKeyName
             Case HKEY_DYN_DATA '&H80000006
@@ -425,6 +436,7 @@ MyEnd:
         ' RegistryKey.DeleteValue(name) throws ArgumentException when the value does not exist.
         ' There is no handler here, so the exception reaches the caller.
         rkey.DeleteValue(ValueName)
+        rkey.Close()
 
         Return 0
 
@@ -483,6 +495,7 @@ MyEnd:
         If rkey Is Nothing Then
             Return -1
         End If
+        rkey.Close()
 
         '
         ' Delete the key:
@@ -715,7 +728,7 @@ MyEnd:
         ' 
         If lResult <> 0 Then GoTo MyEnd
 
-        If lValueType <> REG_SZ Then GoTo MyEnd
+        If lValueType <> REG_SZ Then lResult = ERROR_UNSUPPORTED_TYPE : GoTo MyEnd
 
         ' The returned size includes the terminating NUL, so 1 or less means an empty string. Any
         ' NULs left in the text are removed.
@@ -733,9 +746,9 @@ MyEnd:
         KeyValue = ""
 
         ' Failures detected from API return codes or from the type check reach here without an
-        ' exception. In that case Err.Number is 0, so the caller gets 0 with an empty KeyValue.
-        ' Only a runtime exception gives a nonzero result.
-        GetRegString = Err.Number
+        ' exception and return that code; a runtime exception returns Err.Number.
+        If Err.Number <> 0 Then lResult = Err.Number
+        GetRegString = lResult
 
         RegCloseKey(lOpenHKey)
 
@@ -787,7 +800,7 @@ MyEnd:
 MyEnd:
         KeyValue = ""
         GetRegStringV2 = CInt(Err.Number)
-        lngKeyHandle.Close()
+        If Not lngKeyHandle Is Nothing Then lngKeyHandle.Close()
 
     End Function
 
@@ -921,9 +934,8 @@ MyEnd:
 
         If lError Then GoTo MyEnd
 
-        ' lError is 0 at this point, so a value of another type returns 0 even though KeyValue was
-        ' not filled as binary.
-        If lValueType <> REG_BINARY Then GoTo MyEnd
+        ' A value of another type returns ERROR_UNSUPPORTED_TYPE.
+        If lValueType <> REG_BINARY Then lError = ERROR_UNSUPPORTED_TYPE : GoTo MyEnd
 
         GetRegBinary = 0
 
@@ -947,10 +959,27 @@ MyEnd:
         ' 
         On Error GoTo MyEnd
 
-        ' RootKeyName is ignored and LocalMachine is always used. A missing key is created, and a
-        ' missing value sets KeyValue to Nothing.
-        lngKeyHandle = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
-        If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.LocalMachine.CreateSubKey(SubKeyName)
+        ' A missing key is created under RootKeyName, and a missing value sets KeyValue to Nothing.
+        Select Case RootKeyName
+            Case HKEY_DYN_DATA '&H80000006
+                lngKeyHandle = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
+                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.DynData.CreateSubKey(SubKeyName)
+            Case HKEY_CURRENT_CONFIG '&H80000005
+                lngKeyHandle = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
+                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.CurrentConfig.CreateSubKey(SubKeyName)
+            Case HKEY_USERS '&H80000003
+                lngKeyHandle = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
+                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.Users.CreateSubKey(SubKeyName)
+            Case HKEY_LOCAL_MACHINE '&H80000002
+                lngKeyHandle = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
+                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.LocalMachine.CreateSubKey(SubKeyName)
+            Case HKEY_CURRENT_USER '&H80000001
+                lngKeyHandle = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
+                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.CurrentUser.CreateSubKey(SubKeyName)
+            Case HKEY_CLASSES_ROOT '&H80000000
+                lngKeyHandle = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
+                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.ClassesRoot.CreateSubKey(SubKeyName)
+        End Select
 
         If lngKeyHandle Is Nothing = False Then
             KeyValue = CType(lngKeyHandle.GetValue(ValueName, Nothing), Byte())
@@ -962,7 +991,7 @@ MyEnd:
 
 MyEnd:
         GetRegBinaryV2 = CInt(Err.Number)
-        lngKeyHandle.Close()
+        If Not lngKeyHandle Is Nothing Then lngKeyHandle.Close()
 
     End Function
 
@@ -1065,9 +1094,9 @@ MyEnd:
 
         If lError Then GoTo MyEnd
 
-        ' A value of another type returns 0 with KeyValue set to 0. A missing value returns the
-        ' API's not-found code.
-        If lValueType <> REG_DWORD Then GoTo MyEnd
+        ' A value of another type returns ERROR_UNSUPPORTED_TYPE with KeyValue set to 0. A missing
+        ' value returns the API's not-found code.
+        If lValueType <> REG_DWORD Then lError = ERROR_UNSUPPORTED_TYPE : GoTo MyEnd
 
         GetRegDword = 0
 
@@ -1130,7 +1159,7 @@ MyEnd:
 MyEnd:
 
         GetRegDwordV2 = CInt(Err.Number)
-        lngKeyHandle.Close()
+        If Not lngKeyHandle Is Nothing Then lngKeyHandle.Close()
 
     End Function
 

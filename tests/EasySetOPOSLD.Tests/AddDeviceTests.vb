@@ -32,6 +32,21 @@ Public Class AddDeviceTests
         AddFromMainWindow(2)
         Assert.Equal({"a10s", "a10s_2"}, SubKeys().OrderBy(Function(s) s).ToArray())
         Assert.NotNull(Node(frm, "A10S_2"))
+
+        ' A definition file with no device in it, listed first, leaves the types to A10S's own file.
+        ResetRegistry()
+        Dim empty As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LineDisplay-Old.inf")
+        File.WriteAllText(empty, "[MaxNumber]" & vbLf)
+        Try
+            SelectNode(MainWindow(), "LineDisplay")
+            Dim dialog As New AddDeviceFrm
+            dialog.Show()
+            Assert.Equal({"A10S"}, dialog.cboData(1).Items.Cast(Of String)().ToArray())
+            dialog.cmdExecute(2).PerformClick()
+        Finally
+            File.Delete(empty)
+        End Try
+        Assert.Equal("COM1", ReadValue("A10S", "Port"))
     End Sub
 
     <Fact>

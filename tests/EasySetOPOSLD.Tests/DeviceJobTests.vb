@@ -154,7 +154,13 @@ Public Class DeviceJobTests
         Assert.Equal("Front", ReadValue("", "Till1"))
         Assert.Equal("A9S", ReadValue("", "Till2"))
 
-        device.Load("LineDisplay", "Front")
+        ' A name another key has gives the key and its LDNs the first free name.
+        device.RenameKey("A9S")
+        Assert.Equal({"a9s", "a9s_2"}, SubKeys().OrderBy(Function(s) s).ToArray())
+        Assert.Equal("A9S_2", ReadValue("", "Till1"))
+        Assert.Equal("A9S", ReadValue("", "Till2"))
+
+        device.Load("LineDisplay", "A9S_2")
         device.Remove()
         Assert.Null(ReadValue("", "Till1"))
         Assert.Equal("A9S", ReadValue("", "Till2"))

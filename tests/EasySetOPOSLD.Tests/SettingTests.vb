@@ -52,6 +52,13 @@ Public Class SettingTests
         SelectNode(frm, "LineDisplay")
         SelectNode(frm, "A10S")
         Assert.Equal("COM3", frm.lblData(4).Text)
+
+        ' A key with no device name saves all the same.
+        MakeDevice("NoName", "", "EasySet LineDisplay")
+        Dim unnamed As SettingFrm = Settings("NoName")
+        unnamed.cboData(0).Text = "COM2"
+        unnamed.cmdExecute(1).PerformClick()
+        Assert.Equal("COM2", ReadValue("NoName", "Port"))
     End Sub
 
     <Fact>
@@ -120,6 +127,13 @@ Public Class SettingTests
             usb.cmdExecute(1).PerformClick()
             Assert.Equal("USB002", ReadValue("Usb", "Port"))
             Assert.Equal("\\?\usb#vid_0483&pid_a036#2", ReadValue("Usb", "SymbolicLink"))
+
+            ' The tenth unit is USB010.
+            File.WriteAllLines(list, Enumerable.Range(1, 10).Select(Function(i) "{28D78FAD-5A12-11D1-AE5B-0000F803A8C2} unit" & i))
+            usb = Settings("Usb")
+            usb.cboData(0).SelectedItem = "USB010"
+            usb.cmdExecute(1).PerformClick()
+            Assert.Equal("unit10", ReadValue("Usb", "SymbolicLink"))
         Finally
             Environment.SetEnvironmentVariable("EASYSET_USB_DEVICES", Nothing)
         End Try
