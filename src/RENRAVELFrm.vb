@@ -59,11 +59,11 @@ Friend Class RENRAVELFrm
             Case 8
                 End
             Case 9
-                ExcuteShell()
+                ExecuteShell()
         End Select
     End Sub
 
-    Private Sub ExcuteShell()
+    Private Sub ExecuteShell()
 
         ' A failed launch, such as a missing program at the fixed path, is shown as a critical
         ' message.

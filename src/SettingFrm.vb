@@ -111,7 +111,7 @@ Friend Class SettingFrm
             SettingBitLength(.mstrBitLengthSel)
             SetBitLength(.mlngBitLength)
 
-            SettngParity(.mstrParitySel)
+            SettingParity(.mstrParitySel)
             SetParity(.mlngParity)
 
             SettingStop(.mstrStopSel)
@@ -456,12 +456,12 @@ Friend Class SettingFrm
     End Sub
 
     Private Sub SetPort(ByVal strPort As String)
-        On Error GoTo ERR_Renamed
+        On Error GoTo ErrorHandler
 
         cboData(0).Text = strPort
 
         Exit Sub
-ERR_Renamed:
+ErrorHandler:
         cboData(0).SelectedIndex = 0
     End Sub
 
@@ -525,7 +525,7 @@ ERR_Renamed:
     End Sub
 
     Private Sub SetBaudrate(ByVal lngBaudrate As Integer)
-        On Error GoTo ERR_Renamed
+        On Error GoTo ErrorHandler
 
         If Mid(gobjOPOS.mstrPort, 1, 3) = "COM" Then
             Select Case lngBaudrate
@@ -542,7 +542,7 @@ ERR_Renamed:
         End If
 
         Exit Sub
-ERR_Renamed:
+ErrorHandler:
         cboData(1).SelectedIndex = 0
     End Sub
 
@@ -586,7 +586,7 @@ ERR_Renamed:
     End Sub
 
     Private Sub SetBitLength(ByVal lngBitLength As Integer)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
 
         Select Case lngBitLength
             Case 0 : cboData(2).Text = "7 bit"
@@ -594,7 +594,7 @@ ERR_Renamed:
         End Select
 
         Exit Sub
-Err_Renamed:
+ErrorHandler:
 
     End Sub
 
@@ -614,7 +614,7 @@ Err_Renamed:
     ''' Parity codes are 0 for NONE, 1 for EVEN and 2 for ODD, the same numbers that DeviceTest
     ''' turns into N, E and O.
     ''' </summary>
-    Private Sub SettngParity(ByVal strParitySel As String)
+    Private Sub SettingParity(ByVal strParitySel As String)
         Dim strSplit As Object
         Dim i As Integer
 
@@ -635,7 +635,7 @@ Err_Renamed:
     End Sub
 
     Private Sub SetParity(ByVal lngParity As Integer)
-        On Error GoTo ERR_Renamed
+        On Error GoTo ErrorHandler
 
         Select Case lngParity
             Case 0 : cboData(3).Text = "NONE"
@@ -644,7 +644,7 @@ Err_Renamed:
         End Select
 
         Exit Sub
-ERR_Renamed:
+ErrorHandler:
 
     End Sub
 
@@ -683,14 +683,14 @@ ERR_Renamed:
     End Sub
 
     Private Sub SetStop(ByVal lngStop As Integer)
-        On Error GoTo ERR_Renamed
+        On Error GoTo ErrorHandler
 
         Select Case lngStop
                              Case 1 : cboData(4).Text = "1 bit"
         End Select
 
         Exit Sub
-ERR_Renamed:
+ErrorHandler:
 
     End Sub
 
@@ -727,14 +727,14 @@ ERR_Renamed:
     End Sub
 
     Private Sub SetHandShake(ByVal lngHandShake As Integer)
-        On Error GoTo ERR_Renamed
+        On Error GoTo ErrorHandler
 
         Select Case lngHandShake
                       Case 2 : cboData(5).Text = "DTR/DSR"
         End Select
 
         Exit Sub
-ERR_Renamed:
+ErrorHandler:
         cboData(5).SelectedIndex = 0
     End Sub
 
@@ -751,7 +751,7 @@ ERR_Renamed:
 
 #End Region
 
-#Region "CranDrawerDevice Setting"
+#Region "CashDrawerDevice Setting"
 
     ''' <summary>
     ''' Open level can be 0 or 1.
@@ -764,12 +764,12 @@ ERR_Renamed:
     End Sub
 
     Private Sub SetOpenLevel(ByVal lngOpenLevel As Integer)
-        On Error GoTo ERR_Renamed
+        On Error GoTo ErrorHandler
 
         cboData(6).Text = lngOpenLevel
 
         Exit Sub
-ERR_Renamed:
+ErrorHandler:
         cboData(6).SelectedIndex = 0
 
     End Sub
@@ -794,12 +794,12 @@ ERR_Renamed:
     End Sub
 
     Private Sub SetConnectorPinNo(ByVal lngConnectorPinNo As Integer)
-        On Error GoTo ERR_Renamed
+        On Error GoTo ErrorHandler
 
         cboData(7).Text = lngConnectorPinNo
 
         Exit Sub
-ERR_Renamed:
+ErrorHandler:
         cboData(7).SelectedIndex = 0
     End Sub
 
