@@ -28,9 +28,6 @@ Friend Class AddLDNFrm
 	End Sub
 
 	Private Sub txtData_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtData.KeyUp
-		Dim KeyCode As Short = eventArgs.KeyCode
-		Dim Shift As Short = eventArgs.KeyData \ &H10000
-
 		' OK is enabled only while the box holds text, rechecked on each key release.
 		If txtData.Text = "" Then
 			cmdExecute(0).Enabled = False

@@ -185,14 +185,11 @@ ERR_H:
     End Sub
 
     Private Sub RemoveLDN()
-        Dim mblnFlag As Boolean
-        mblnFlag = True
         If MsgBox("Logical Device Name '" & cboLDN.Text & "' is currently used. Do you want to remove it?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' Removes whichever name cboLDN shows. After a refresh that is the first entry, unless
             ' the user picked another.
             gobjOPOS.RemoveLDN(cboLDN.Text)
             TreeView_Click(TreeView, New System.EventArgs())
-            mblnFlag = False
         End If
     End Sub
     Private Sub RenameLDN()
@@ -323,8 +320,6 @@ ERR_H:
         Call loadRegistryPathByCmdSize()
 
         lblCopyright(1).Text = VERSION
-
-        Dim tempKey() As String = {conPOSPrinter_RegistryKey, conCashDrawer_RegistryKey, conScanner_RegistryKey, conLineDisplay_RegistryKey, conMSR_RegistryKey}
 
         For tempIdx = 0 To TreeView.Nodes.Count - 1
             ' Only the LineDisplay root is filled from the registry. Every other root gets no

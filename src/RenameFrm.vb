@@ -44,8 +44,6 @@ Partial Friend Class RenameFrm
     End Sub
 
     Private Sub txtData_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtData.KeyUp
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
         If txtData.Text = "" Then
             cmdExecute(0).Enabled = False
         Else

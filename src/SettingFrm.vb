@@ -75,9 +75,6 @@ Friend Class SettingFrm
 #Region "Form Load"
 
     Private Sub SettingFrm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim blnLoad As Object
-        blnLoad = True
-
         Me.Text = gobjOPOS.mstrDeviceName & " Device Settings "
 
         With gobjOPOS
@@ -319,7 +316,6 @@ Friend Class SettingFrm
                 _FrameName_3.Text = "[ Device Description ]"
             End If
         End With
-        blnLoad = False
 
     End Sub
 
