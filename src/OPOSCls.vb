@@ -145,8 +145,8 @@ Friend Class OPOSCls
         'Step 1: Get device information set handle
         'for all devices of the PosUsb Class GUID
         'that are presently available on the system
-        hHandle = modUsbSetup.SetupDiGetClassDevs(usbClassInfo, 0, 0, &H2 Or &H10)
-        If hHandle = -1 Then
+        hHandle = modUsbSetup.SetupDiGetClassDevs(usbClassInfo, 0, 0, modUsbSetup.DIGCF_PRESENT Or modUsbSetup.DIGCF_DEVICEINTERFACE)
+        If hHandle = modUsbSetup.INVALID_HANDLE_VALUE Then
             Return Nothing
         End If
 
@@ -254,8 +254,8 @@ Friend Class OPOSCls
             .Data4(7) = &HC2
         End With
 
-        hHandle = modUsbSetup.SetupDiGetClassDevs(usbClassInfo, vbNullString, 0, &H2 Or &H10)
-        If hHandle = -1 Then
+        hHandle = modUsbSetup.SetupDiGetClassDevs(usbClassInfo, vbNullString, 0, modUsbSetup.DIGCF_PRESENT Or modUsbSetup.DIGCF_DEVICEINTERFACE)
+        If hHandle = modUsbSetup.INVALID_HANDLE_VALUE Then
             ' -1 means the device set could not be opened. A count of 0 means it opened but
             ' nothing matched.
             Return -1
@@ -339,11 +339,7 @@ Friend Class OPOSCls
     End Function
 
     Public Function NumberofDevicesV3(ByVal guid As String) As Integer
-        Dim lngStrLen As Long
-
-        lngStrLen = modUsbSetup.PBUTIL_NumberofDevices(guid)
-
-        NumberofDevicesV3 = lngStrLen
+        NumberofDevicesV3 = modUsbSetup.PBUTIL_NumberofDevices(guid)
     End Function
 
     Public Sub Read(ByVal strFileName As String, ByVal strDeviceType As String)
@@ -666,9 +662,9 @@ Friend Class OPOSCls
             For intCnt = 0 To intCount - 1
                 If strEnvValues(intCnt) = mstrKeyName Then
                     '' Del
-                    Call DeleteRegValue(&H80000002, strSubKey, strEnvNames(intCnt))
+                    Call DeleteRegValue(HKEY_LOCAL_MACHINE, strSubKey, strEnvNames(intCnt))
                     '//Set-Rename
-                    Call SetRegStringV2(&H80000002, strSubKey, strEnvNames(intCnt), strKeyName)
+                    Call SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKey, strEnvNames(intCnt), strKeyName)
                 End If
             Next
         End If
@@ -909,7 +905,7 @@ Friend Class OPOSCls
         End If
 
         '//レジストリ値をローカルマシンに書き込み
-        Call SetRegStringV2(&H80000002, strSubKey, strLDN, mstrKeyName)
+        Call SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKey, strLDN, mstrKeyName)
 
         AddLDN = True
     End Function
@@ -920,7 +916,7 @@ Friend Class OPOSCls
         strSubKey = GetRegSubKey(mstrDeviceClass)
         If strSubKey = "" Then Exit Sub
 
-        DeleteRegValue(&H80000002, strSubKey, strLDN)
+        DeleteRegValue(HKEY_LOCAL_MACHINE, strSubKey, strLDN)
 
     End Sub
 
@@ -938,9 +934,9 @@ Friend Class OPOSCls
         End If
 
         'Del-Rename
-        Call DeleteRegValue(&H80000002, strSubKey, strCurrent)
+        Call DeleteRegValue(HKEY_LOCAL_MACHINE, strSubKey, strCurrent)
 
-        Call SetRegStringV2(&H80000002, strSubKey, strNew, mstrKeyName)
+        Call SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKey, strNew, mstrKeyName)
 
         RenameLDN = True
     End Function
@@ -953,7 +949,7 @@ Friend Class OPOSCls
         ' With no class subkey the arrays and intCount are left unchanged. Callers rely on
         ' intCount starting at 0.
         If strSubKey = "" Then Exit Sub
-        Call GetRegEnumValueV2(&H80000002, strSubKey, strEnvNames, strEnvValues, intCount)
+        Call GetRegEnumValueV2(HKEY_LOCAL_MACHINE, strSubKey, strEnvNames, strEnvValues, intCount)
     End Sub
 
     ''' <summary>
@@ -978,7 +974,7 @@ Friend Class OPOSCls
             For intCnt = 0 To intCount - 1
                 If strEnvValues(intCnt) = mstrKeyName Then
                     '' Del
-                    Call DeleteRegValue(&H80000002, strSubKey, strEnvNames(intCnt))
+                    Call DeleteRegValue(HKEY_LOCAL_MACHINE, strSubKey, strEnvNames(intCnt))
                 End If
             Next
         End If
@@ -1008,7 +1004,7 @@ Friend Class OPOSCls
 
         '// ---------------------------------------------------------------------
         '//レジストリ値をローカルマシンに書き込み
-        Call SetRegStringV2(&H80000002, strSubKey, strPvalue, strPname)
+        Call SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKey, strPvalue, strPname)
 
         ListPrinter = True
 
@@ -1020,6 +1016,6 @@ Friend Class OPOSCls
         Dim strSubKey As String
 
         strSubKey = RegKeyTemp
-        Call GetRegEnumValueV2(&H80000002, strSubKey, strEnvNames, strEnvValues, intCount)
+        Call GetRegEnumValueV2(HKEY_LOCAL_MACHINE, strSubKey, strEnvNames, strEnvValues, intCount)
     End Sub
 End Class

@@ -849,11 +849,11 @@ ErrorHandler:
         Dim lngError As Integer
 
         lngError = VFD.Open(gobjOPOS.mstrKeyName)
-        If lngError <> 0 Then Exit Sub
+        If lngError <> OPOS_SUCCESS Then Exit Sub
 
         ' The claim waits up to 3000 ms for the device.
         lngError = VFD.ClaimDevice(3000)
-        If lngError <> 0 Then
+        If lngError <> OPOS_SUCCESS Then
             VFD.Close()
             Exit Sub
         End If
@@ -861,7 +861,7 @@ ErrorHandler:
         VFD.DeviceEnabled = True
 
         ' Setting DeviceEnabled returns nothing, so success is read from ResultCode.
-        If VFD.ResultCode <> 0 Then
+        If VFD.ResultCode <> OPOS_SUCCESS Then
             VFD.ReleaseDevice()
             VFD.Close()
         Else
@@ -902,7 +902,7 @@ ErrorHandler:
 
             ' Both branches release and close, so the device is freed whatever the last result
             ' was.
-            If VFD.ResultCode <> 0 Then
+            If VFD.ResultCode <> OPOS_SUCCESS Then
                 VFD.ReleaseDevice()
                 VFD.Close()
             Else
