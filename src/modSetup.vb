@@ -93,10 +93,9 @@ Module modSetup
     ''' <summary>
     ''' Chooses the registry paths for this process. It must run before any code reads a RegKeyX or
     ''' conX_RegistryKey variable, because until then they are all Nothing and GetRegSubKey hands
-    ''' back Nothing even for known classes. Calling it again only reassigns the same values. It is
-    ''' declared as a Function but assigns no result, so a caller gets Nothing back.
+    ''' back Nothing even for known classes. Calling it again only reassigns the same values.
     ''' </summary>
-    Public Function loadRegistryPathByCmdSize()
+    Public Sub loadRegistryPathByCmdSize()
         ' IntPtr.Size is 8 only in a 64-bit process and 4 in a 32-bit one, so this test follows
         ' the bitness of this program, not of Windows. A 64-bit process writes straight into the
         ' Wow6432Node paths, where 32-bit programs see HKLM\Software. A 32-bit process on 64-bit
@@ -139,7 +138,7 @@ Module modSetup
 
             conMSR_RegistryKey = conMSR_RegistryKey32
         End If
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Maps a device class name to the registry path chosen for this process. Under Option Compare
@@ -303,7 +302,7 @@ Module modSetup
         ' Each GetX passes its own return variable ByRef into modRegedit, so the function returns
         ' whatever the helper leaves in that variable. If the helper stores nothing, a String
         ' getter returns Nothing and an Integer getter returns 0.
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "DeviceName", GetDeviceName)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "DeviceName", GetDeviceName)
     End Function
     '2002/09/09
     'Convert for VB6
@@ -311,7 +310,7 @@ Module modSetup
 
         ' Every setter writes under HKEY_LOCAL_MACHINE, which on Windows normally needs
         ' administrator rights.
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "DeviceName", strDeviceName)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "DeviceName", strDeviceName)
     End Sub
     '--Read Profile String[DeviceDesc]---------------------------------------------------
     '
@@ -345,13 +344,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetDeviceDesc(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "DeviceDesc", GetDeviceDesc)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "DeviceDesc", GetDeviceDesc)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetDeviceDesc(ByVal strSubKeyName As String, ByVal strDeviceDesc As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "DeviceDesc", strDeviceDesc)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "DeviceDesc", strDeviceDesc)
     End Sub
     '--Read Profile String[DriverClassGUID]----------------------------------------------
     '
@@ -369,13 +368,13 @@ Module modSetup
         ' Unlike the other string getters, this one starts from "". A result the helper leaves
         ' untouched therefore comes back as an empty string rather than Nothing.
         GetDriverClassGUID = ""
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "DriverClassGUID", GetDriverClassGUID)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "DriverClassGUID", GetDriverClassGUID)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetDriverClassGUID(ByVal strSubKeyName As String, ByVal strDriverClassGUID As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "DriverClassGUID", strDriverClassGUID)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "DriverClassGUID", strDriverClassGUID)
     End Sub
     '--Read Profile String[SOName]-----------------------------------------------------
     '
@@ -411,13 +410,13 @@ Module modSetup
 
         ' The value name "" addresses the key's unnamed default value in the registry, so SOName
         ' is kept there and not under a value called SOName.
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "", GetSOName)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "", GetSOName)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetSOName(ByVal strSubKeyName As String, ByVal strSOName As String)
         ' Writes the key's default value, which is why "" is passed instead of a value name.
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "", strSOName)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "", strSOName)
     End Sub
 
     '--Read Profile String[ADKConfig]-----------------------------------------------------
@@ -452,13 +451,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetADKConfig(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ADKConfig", GetADKConfig)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ADKConfig", GetADKConfig)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetADKConfig(ByVal strSubKeyName As String, ByVal strADKConfig As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ADKConfig", strADKConfig)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ADKConfig", strADKConfig)
     End Sub
 
     '--Read Profile String[Port]----------------------------------------------------
@@ -493,13 +492,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetPort(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Port", GetPort)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Port", GetPort)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetPort(ByVal strSubKeyName As String, ByVal strPort As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Port", strPort)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Port", strPort)
     End Sub
     '--Read Profile String[Vid]----------------------------------------------------
     '
@@ -514,13 +513,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetVid(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Vid", GetVid)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Vid", GetVid)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetVid(ByVal strSubKeyName As String, ByVal strVid As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Vid", strVid)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Vid", strVid)
     End Sub
     '--Read Profile String[Pid]----------------------------------------------------
     '
@@ -534,13 +533,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetPid(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Pid", GetPid)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Pid", GetPid)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetPid(ByVal strSubKeyName As String, ByVal strPid As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Pid", strPid)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Pid", strPid)
     End Sub
     '2002/09/09
     'Convert for VB6
@@ -548,13 +547,13 @@ Module modSetup
 
         ' SymbolicLink has no INI reader here; it only moves between the registry getter and
         ' setter.
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "SymbolicLink", GetSymbolicLink)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "SymbolicLink", GetSymbolicLink)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetSymbolicLink(ByVal strSubKeyName As String, ByVal strSymbolicLink As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "SymbolicLink", strSymbolicLink)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "SymbolicLink", strSymbolicLink)
 
     End Sub
     '--Read Profile String[TCP/IP]-----------------------------------------------------
@@ -570,13 +569,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetTcpIp(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "TcpIp", GetTcpIp)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "TcpIp", GetTcpIp)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetTcpIp(ByVal strSubKeyName As String, ByVal strTcpIp As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "TcpIp", strTcpIp)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "TcpIp", strTcpIp)
     End Sub
 
     '--Read Profile String[Baudrate]-----------------------------------------------------
@@ -622,7 +621,7 @@ Module modSetup
         ' Numeric settings go through the Dword helpers, while the Sel, display and identification
         ' settings go through the String helpers. Keep each value name on the same helper pair for
         ' reading and writing, or a getter will meet a value written by the other pair.
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Baudrate", GetBaudrate)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Baudrate", GetBaudrate)
     End Function
 
     '2006/05/18
@@ -630,7 +629,7 @@ Module modSetup
     Public Sub SetBaudrate(ByVal strSubKeyName As String, ByVal lngBaudrate As Integer)
         ' The setters take Integer, so only values from -2147483648 to 2147483647 can be passed
         ' in.
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Baudrate", lngBaudrate)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Baudrate", lngBaudrate)
     End Sub
     '--Read Profile String[BitLength]-----------------------------------------------------
     '
@@ -666,14 +665,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetBitLength(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "BitLength", GetBitLength)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "BitLength", GetBitLength)
     End Function
 
     '2006/05/18
     'Convert for VB6
     Public Sub SetBitLength(ByVal strSubKeyName As String, ByVal lngBitLength As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "BitLength", lngBitLength)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "BitLength", lngBitLength)
     End Sub
     '--Read Profile String[Parity]-----------------------------------------------------
     '
@@ -707,14 +706,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetParity(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Parity", GetParity)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Parity", GetParity)
     End Function
 
     '2006/05/18
     'Convert for VB6
     Public Sub SetParity(ByVal strSubKeyName As String, ByVal lngParity As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Parity", lngParity)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Parity", lngParity)
     End Sub
     '--Read Profile String[Stop]-----------------------------------------------------
     '
@@ -748,14 +747,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetStop(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Stop", GetStop)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Stop", GetStop)
     End Function
 
     '2006/05/18
     'Convert for VB6
     Public Sub SetStop(ByVal strSubKeyName As String, ByVal lngStop As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Stop", lngStop)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Stop", lngStop)
     End Sub
     '--Read Profile String[XonXoff]-----------------------------------------------------
     '
@@ -789,13 +788,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetXonXoff(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "XonXoff", GetXonXoff)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "XonXoff", GetXonXoff)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetXonXoff(ByVal strSubKeyName As String, ByVal lngXonXoff As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "XonXoff", lngXonXoff)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "XonXoff", lngXonXoff)
     End Sub
     '--Read Profile String[HandShake]-----------------------------------------------------
     '
@@ -829,13 +828,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetHandShake(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "HandShake", GetHandShake)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "HandShake", GetHandShake)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetHandShake(ByVal strSubKeyName As String, ByVal lngHandShake As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "HandShake", lngHandShake)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "HandShake", lngHandShake)
     End Sub
     '--Read Profile String[InputBuf]-----------------------------------------------------
     '
@@ -869,13 +868,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetInputBuf(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "InputBuf", GetInputBuf)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "InputBuf", GetInputBuf)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetInputBuf(ByVal strSubKeyName As String, ByVal lngInputBuf As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "InputBuf", lngInputBuf)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "InputBuf", lngInputBuf)
     End Sub
     '--Read Profile String[OutputBuf]-----------------------------------------------------
     '
@@ -909,13 +908,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetOutputBuf(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "OutputBuf", GetOutputBuf)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "OutputBuf", GetOutputBuf)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetOutputBuf(ByVal strSubKeyName As String, ByVal lngOutputBuf As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "OutputBuf", lngOutputBuf)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "OutputBuf", lngOutputBuf)
     End Sub
     '--Read Profile String[Timeout]-----------------------------------------------------
     '
@@ -949,13 +948,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetTimeout(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Timeout", GetTimeout)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Timeout", GetTimeout)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetTimeout(ByVal strSubKeyName As String, ByVal lngTimeout As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Timeout", lngTimeout)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Timeout", lngTimeout)
     End Sub
     '--Read Profile String[PortShare]-----------------------------------------------------
     '
@@ -989,13 +988,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetPortShare(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "PortShare", GetPortShare)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "PortShare", GetPortShare)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetPortShare(ByVal strSubKeyName As String, ByVal lngPortShare As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "PortShare", lngPortShare)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "PortShare", lngPortShare)
     End Sub
     '--Read Profile String[BaudrateSel]-----------------------------------------------------
     '
@@ -1031,13 +1030,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetBaudrateSel(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "BaudrateSel", GetBaudrateSel)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "BaudrateSel", GetBaudrateSel)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetBaudrateSel(ByVal strSubKeyName As String, ByVal strBaudrateSel As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "BaudrateSel", strBaudrateSel)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "BaudrateSel", strBaudrateSel)
     End Sub
     '--Read Profile String[BitLengthSel]-----------------------------------------------------
     '
@@ -1071,13 +1070,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetBitLengthSel(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "BitLengthSel", GetBitLengthSel)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "BitLengthSel", GetBitLengthSel)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetBitLengthSel(ByVal strSubKeyName As String, ByVal strBitLengthSel As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "BitLengthSel", strBitLengthSel)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "BitLengthSel", strBitLengthSel)
     End Sub
     '--Read Profile String[ParitySel]-----------------------------------------------------
     '
@@ -1111,13 +1110,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetParitySel(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ParitySel", GetParitySel)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ParitySel", GetParitySel)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetParitySel(ByVal strSubKeyName As String, ByVal strParitySel As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ParitySel", strParitySel)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ParitySel", strParitySel)
     End Sub
     '--Read Profile String[StopSel]-----------------------------------------------------
     '
@@ -1151,13 +1150,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetStopSel(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "StopSel", GetStopSel)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "StopSel", GetStopSel)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetStopSel(ByVal strSubKeyName As String, ByVal strStopSel As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "StopSel", strStopSel)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "StopSel", strStopSel)
     End Sub
     '--Read Profile String[XonXoffSel]-----------------------------------------------------
     '
@@ -1191,13 +1190,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetXonXoffSel(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "XonXoffSel", GetXonXoffSel)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "XonXoffSel", GetXonXoffSel)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetXonXoffSel(ByVal strSubKeyName As String, ByVal strXonXoffSel As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "XonXoffSel", strXonXoffSel)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "XonXoffSel", strXonXoffSel)
     End Sub
     '--Read Profile String[HandShakeSel]-----------------------------------------------------
     '
@@ -1231,13 +1230,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetHandShakeSel(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "HandShakeSel", GetHandShakeSel)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "HandShakeSel", GetHandShakeSel)
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetHandShakeSel(ByVal strSubKeyName As String, ByVal strHandShakeSel As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "HandShakeSel", strHandShakeSel)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "HandShakeSel", strHandShakeSel)
     End Sub
     '--Read Profile String[ISO]-----------------------------------------------------
     '
@@ -1267,14 +1266,14 @@ Module modSetup
     Public Function GetISO(ByVal strSubKeyName As String) As String
 
         ' ISO has readers for SINFO, PINFO, UINFO and NINFO only, with no GINFO variant.
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ISO", GetISO)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ISO", GetISO)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetISO(ByVal strSubKeyName As String, ByVal strTransSentinels As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ISO", strTransSentinels)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ISO", strTransSentinels)
 
     End Sub
     ''' <summary>
@@ -1305,14 +1304,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetJISOne(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "JISOne", GetJISOne)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "JISOne", GetJISOne)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetJISOne(ByVal strSubKeyName As String, ByVal strTransSentinels As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "JISOne", strTransSentinels)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "JISOne", strTransSentinels)
 
     End Sub
     Public Function ReadJISTwoS(ByVal strFileName As String) As String
@@ -1339,14 +1338,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetJISTwo(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "JISTwo", GetJISTwo)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "JISTwo", GetJISTwo)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetJISTwo(ByVal strSubKeyName As String, ByVal strTransSentinels As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "JISTwo", strTransSentinels)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "JISTwo", strTransSentinels)
 
     End Sub
     '--Read Profile String[TransmitSentinels]-----------------------------------------------------
@@ -1376,14 +1375,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetTransmitSentinels(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "TransmitSentinels", GetTransmitSentinels)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "TransmitSentinels", GetTransmitSentinels)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetTransmitSentinels(ByVal strSubKeyName As String, ByVal strTransSentinels As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "TransmitSentinels", strTransSentinels)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "TransmitSentinels", strTransSentinels)
 
     End Sub
     '--Read Profile String[Brightness]-----------------------------------------------------
@@ -1415,14 +1414,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetBrightness(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Brightness", GetBrightness)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Brightness", GetBrightness)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetBrightness(ByVal strSubKeyName As String, ByVal strBrightness As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Brightness", strBrightness)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Brightness", strBrightness)
 
     End Sub
     '--Read Profile String[Blink]-----------------------------------------------------
@@ -1452,14 +1451,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetBlink(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Blink", GetBlink)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Blink", GetBlink)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetBlink(ByVal strSubKeyName As String, ByVal strBlink As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Blink", strBlink)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Blink", strBlink)
 
     End Sub
     '--Read Profile String[InterCharWait]-----------------------------------------------------
@@ -1489,14 +1488,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetInterCharWait(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "InterCharWait", GetInterCharWait)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "InterCharWait", GetInterCharWait)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetInterCharWait(ByVal strSubKeyName As String, ByVal strBlink As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "InterCharWait", strBlink)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "InterCharWait", strBlink)
 
     End Sub
     '--Read Profile String[Reverse]-----------------------------------------------------
@@ -1526,14 +1525,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetReverse(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Reverse", GetReverse)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Reverse", GetReverse)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetReverse(ByVal strSubKeyName As String, ByVal strReverse As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Reverse", strReverse)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Reverse", strReverse)
 
     End Sub
     '--Read Profile String[CharacterSet]-----------------------------------------------------
@@ -1563,14 +1562,14 @@ Module modSetup
     'Convert for VB6
     Public Function GetCharacterSet(ByVal strSubKeyName As String) As String
 
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "CharacterSet", GetCharacterSet)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "CharacterSet", GetCharacterSet)
 
     End Function
     '2002/09/09
     'Convert for VB6
     Public Sub SetCharacterSet(ByVal strSubKeyName As String, ByVal strCharacterSet As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "CharacterSet", strCharacterSet)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "CharacterSet", strCharacterSet)
 
     End Sub
     '--Read Profile String[IdleSleep]-----------------------------------------------------
@@ -1605,13 +1604,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetIdleSleep(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "IdleSleep", GetIdleSleep)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "IdleSleep", GetIdleSleep)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetIdleSleep(ByVal strSubKeyName As String, ByVal lngIdleSleep As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "IdleSleep", lngIdleSleep)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "IdleSleep", lngIdleSleep)
     End Sub
     '--Read Profile String[InputSleep]-----------------------------------------------------
     '                      [ImageSleep]
@@ -1674,24 +1673,24 @@ Module modSetup
     'Convert for VB6
     Public Function GetInputSleep(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "InputSleep", GetInputSleep)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "InputSleep", GetInputSleep)
     End Function
     ''' <summary>
     ''' Reads ImageSleep, which is distinct from the InputSleep value read just above.
     ''' </summary>
     Public Function GetImageSleep(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ImageSleep", GetImageSleep)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ImageSleep", GetImageSleep)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetInputSleep(ByVal strSubKeyName As String, ByVal lngInputSleep As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "InputSleep", lngInputSleep)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "InputSleep", lngInputSleep)
     End Sub
     Public Sub SetImageSleep(ByVal strSubKeyName As String, ByVal lngImageSleep As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ImageSleep", lngImageSleep)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ImageSleep", lngImageSleep)
     End Sub
 
     '--Read Profile String[OpenLevel]-----------------------------------------------------
@@ -1726,13 +1725,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetOpenLevel(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "OpenLevel", GetOpenLevel)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "OpenLevel", GetOpenLevel)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetOpenLevel(ByVal strSubKeyName As String, ByVal lngOpenLevel As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "OpenLevel", lngOpenLevel)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "OpenLevel", lngOpenLevel)
     End Sub
     '--Read Profile String[PulseOnTime]-----------------------------------------------------
     '
@@ -1766,13 +1765,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetPulseOnTime(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "PulseOnTime", GetPulseOnTime)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "PulseOnTime", GetPulseOnTime)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetPulseOnTime(ByVal strSubKeyName As String, ByVal lngPulseOnTime As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "PulseOnTime", lngPulseOnTime)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "PulseOnTime", lngPulseOnTime)
 
     End Sub
     '--Read Profile String[PulseOffTime]-----------------------------------------------------
@@ -1807,13 +1806,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetPulseOffTime(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "PulseOffTime", GetPulseOffTime)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "PulseOffTime", GetPulseOffTime)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetPulseOffTime(ByVal strSubKeyName As String, ByVal lngPulseOffTime As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "PulseOffTime", lngPulseOffTime)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "PulseOffTime", lngPulseOffTime)
 
     End Sub
     '--Read Profile String[ConnectorPinNo]-----------------------------------------------------
@@ -1848,13 +1847,13 @@ Module modSetup
     'Convert for VB6
     Public Function GetConnectorPinNo(ByVal strSubKeyName As String) As Integer
 
-        modRegedit.GetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ConnectorPinNo", GetConnectorPinNo)
+        modRegedit.GetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ConnectorPinNo", GetConnectorPinNo)
     End Function
     '2006/05/18
     'Convert for VB6
     Public Sub SetConnectorPinNo(ByVal strSubKeyName As String, ByVal lngConnectorPinNo As Integer)
 
-        modRegedit.SetRegDwordV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "ConnectorPinNo", lngConnectorPinNo)
+        modRegedit.SetRegDwordV2(HKEY_LOCAL_MACHINE, strSubKeyName, "ConnectorPinNo", lngConnectorPinNo)
 
     End Sub
 
@@ -1880,11 +1879,11 @@ Module modSetup
     Public Function GetDescription(ByVal strSubKeyName As String) As String
 
         ' Uses the same ByRef return pattern as the other string getters.
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Description", GetDescription)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Description", GetDescription)
     End Function
     Public Sub SetDescription(ByVal strSubKeyName As String, ByVal strDescription As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Description", strDescription)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Description", strDescription)
     End Sub
 
     Public Function ReadVersion(ByVal strDeviceClass As String) As String
@@ -1906,12 +1905,12 @@ Module modSetup
 
         ' Declared without a return type, so it returns Object. Under Option Strict Off a caller
         ' can still assign the result to a String.
-        modRegedit.GetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Version", GetVersion)
+        modRegedit.GetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Version", GetVersion)
     End Function
 
     Public Sub SetVersion(ByVal strSubKeyName As String, ByVal strVersion As String)
 
-        modRegedit.SetRegStringV2(CLng(HKEY_LOCAL_MACHINE), strSubKeyName, "Version", strVersion)
+        modRegedit.SetRegStringV2(HKEY_LOCAL_MACHINE, strSubKeyName, "Version", strVersion)
     End Sub
     '//////////////////////////////////////////////////////////////////////////////2002/09/09 Add
 
@@ -1925,10 +1924,7 @@ Module modSetup
     End Function
 
     Public Sub DeleteKeyName(ByVal strSubKeyName As String)
-        ' The extra parentheses around HKEY_LOCAL_MACHINE make Visual Basic pass a copy, even if
-        ' DeleteRegKey declares that parameter ByRef. The call therefore cannot change the value
-        ' the rest of this module passes as the root.
-        DeleteRegKey((HKEY_LOCAL_MACHINE), strSubKeyName)
+        DeleteRegKey(HKEY_LOCAL_MACHINE, strSubKeyName)
     End Sub
 
     Public Function ReadCommunicationNumber(ByVal strFileName As String) As Integer
