@@ -93,7 +93,6 @@ Module modRegedit
     Public Function GetRegEnumValue(ByVal RootKeyName As Integer, ByVal SubKey As String, ByRef strEnvNames() As String, ByRef strEnvValues() As String, ByRef intCount As Short) As Integer
 
         Dim strBuffer As String
-        Dim lngDataBufferSize As Integer
         Dim lngKeyHandle As Integer
         Dim lngValueNameSize As Integer
         Dim lngValueNameLen As Integer
@@ -105,7 +104,6 @@ Module modRegedit
         Dim n As String
         Dim intgCounts As Integer
         Dim lngIndex As Integer
-        Dim strBuf() As String
         Dim i As Short
         Dim strE$
 
@@ -305,7 +303,6 @@ MyEnd:
         Dim lReturn As Integer
         Dim strBuffer As String
         Dim lngBufferSize As Integer
-        Dim MySubKeyNames As Object
         Dim strSubKeys As Object
         Dim lngSubKeyCount As Integer
         Dim udtLastWriteTime As FILETIME
@@ -568,7 +565,6 @@ MyEnd:
         ' Opens with full access, and on ERROR_FILE_NOT_FOUND creates the key instead, so success
         ' always yields a handle. The caller owns that handle and must close it with RegCloseKey.
         Dim lResult As Integer
-        Dim lDisposition As Integer
         '
         ' Open the key:
         ' 
@@ -614,7 +610,6 @@ MyEnd:
         ' gives 4 and a double-byte character adds 2.
         Dim lKeyHandle As Integer
         Dim lError As Integer
-        Dim lValueLength As Integer
 
         '
         ' Open key names as needed:
@@ -999,7 +994,6 @@ MyEnd:
     Public Function SetRegDword(ByVal RootKeyName As Integer, ByVal SubKeyName As String, ByVal ValueName As String, ByVal KeyValue As Integer) As Integer
         Dim lKeyHandle As Integer
         Dim lError As Integer
-        Dim lValueLength As Integer
         '
         ' Open key names as needed:
         ' 
