@@ -236,10 +236,9 @@ MyEnd:
     Public Function GetRegEnumValueV2(ByVal RootKeyName As Integer, ByVal SubKey As String, ByRef strEnvNames() As String, ByRef strEnvValues() As String, ByRef intCount As Short) As Integer
 
         Dim rk As Microsoft.Win32.RegistryKey
-        Dim MySubKeyNames As Integer
+        Dim intValueCount As Integer
         Dim i As Integer
-        Dim MySubKeyNamess(), str As String
-        Dim od As Integer
+        Dim strValueNames(), str As String
 
         'Pour Vérifier l'existence d'une clé 
         Select Case RootKeyName
@@ -262,24 +261,22 @@ MyEnd:
         End If
 
         i = 0
-        MySubKeyNames = rk.ValueCount
+        intValueCount = rk.ValueCount
 
-        intCount = CShort(MySubKeyNames)
+        intCount = CShort(intValueCount)
 
-        If MySubKeyNames > 0 Then
-            ReDim strEnvNames(MySubKeyNames - 1)
-            ReDim strEnvValues(MySubKeyNames - 1)
+        If intValueCount > 0 Then
+            ReDim strEnvNames(intValueCount - 1)
+            ReDim strEnvValues(intValueCount - 1)
         Else
             rk.Close()
             Return -1
         End If
 
-        ReDim MySubKeyNamess(intCount)
-        MySubKeyNamess = rk.GetValueNames()
-        od = strEnvNames.Length + 1
+        strValueNames = rk.GetValueNames()
 
-        Do While i <= MySubKeyNames - 1
-            str = MySubKeyNamess(i)
+        Do While i <= intValueCount - 1
+            str = strValueNames(i)
             strEnvNames(i) = str
             ' CStr turns a DWORD into decimal text, so 300 comes back as "300" here but as
             ' "0000012C" from GetRegEnumValue.
@@ -639,39 +636,39 @@ MyEnd:
 
     Public Function SetRegStringV2(ByVal RootKeyName As Integer, ByVal SubKeyName As String, ByVal ValueName As String, ByVal KeyValue As String) As Integer
 
-        Dim lngKeyHandle As Microsoft.Win32.RegistryKey
+        Dim rkey As Microsoft.Win32.RegistryKey
 
         Select Case RootKeyName
             Case HKEY_DYN_DATA '&H80000006
-                lngKeyHandle = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.DynData.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.DynData.CreateSubKey(SubKeyName)
             Case HKEY_CURRENT_CONFIG '&H80000005
-                lngKeyHandle = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.CurrentConfig.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.CurrentConfig.CreateSubKey(SubKeyName)
             Case HKEY_USERS '&H80000003
-                lngKeyHandle = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.Users.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.Users.CreateSubKey(SubKeyName)
             Case HKEY_LOCAL_MACHINE '&H80000002
-                lngKeyHandle = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.LocalMachine.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.LocalMachine.CreateSubKey(SubKeyName)
             Case HKEY_CURRENT_USER '&H80000001
-                lngKeyHandle = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.CurrentUser.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.CurrentUser.CreateSubKey(SubKeyName)
             Case HKEY_CLASSES_ROOT '&H80000000
-                lngKeyHandle = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.ClassesRoot.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.ClassesRoot.CreateSubKey(SubKeyName)
         End Select
 
         'Pour Vérifier l'existence d'une clé 
-        If lngKeyHandle Is Nothing Then
+        If rkey Is Nothing Then
             Return -1
         End If
 
         ' When KeyValue is Nothing, no value is written but the function still returns 0.
         If CStr(KeyValue) Is Nothing = False Then
-            lngKeyHandle.SetValue(ValueName, KeyValue, Microsoft.Win32.RegistryValueKind.String)
+            rkey.SetValue(ValueName, KeyValue, Microsoft.Win32.RegistryValueKind.String)
         End If
-        lngKeyHandle.Close()
+        rkey.Close()
 
         Return 0
 
@@ -750,7 +747,7 @@ MyEnd:
     End Function
 
     Public Function GetRegStringV2(ByVal RootKeyName As Integer, ByVal SubKeyName As String, ByVal ValueName As String, ByRef KeyValue As String) As Integer
-        Dim lngKeyHandle As Microsoft.Win32.RegistryKey
+        Dim rkey As Microsoft.Win32.RegistryKey
         '
         ' Determine the value of a key.
         ' 
@@ -758,29 +755,29 @@ MyEnd:
 
         Select Case RootKeyName
             Case HKEY_DYN_DATA '&H80000006
-                lngKeyHandle = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
             Case HKEY_CURRENT_CONFIG '&H80000005
-                lngKeyHandle = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
             Case HKEY_USERS '&H80000003
-                lngKeyHandle = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
             Case HKEY_LOCAL_MACHINE '&H80000002
-                lngKeyHandle = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
             Case HKEY_CURRENT_USER '&H80000001
-                lngKeyHandle = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
             Case HKEY_CLASSES_ROOT '&H80000000
-                lngKeyHandle = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
         End Select
 
         'Pour Vérifier l'existence d'une clé 
-        If lngKeyHandle Is Nothing Then
+        If rkey Is Nothing Then
             Return -1
 
         End If
 
-        If lngKeyHandle Is Nothing = False Then
+        If rkey Is Nothing = False Then
             ' DoNotExpandEnvironmentNames keeps %NAME% references in expandable strings as they
             ' are. A missing value returns "", and numeric values come back as decimal text.
-            KeyValue = CStr(lngKeyHandle.GetValue(ValueName, "", Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames))
+            KeyValue = CStr(rkey.GetValue(ValueName, "", Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames))
         End If
 
         If KeyValue.Length >= 1 Then
@@ -789,28 +786,28 @@ MyEnd:
             KeyValue = ""
         End If
 
-        lngKeyHandle.Close()
+        rkey.Close()
         Return 0
 
 MyEnd:
         KeyValue = ""
         GetRegStringV2 = CInt(Err.Number)
-        If Not lngKeyHandle Is Nothing Then lngKeyHandle.Close()
+        If Not rkey Is Nothing Then rkey.Close()
 
     End Function
 
-    Public Function HLEN(ByRef str_Renamed As String) As Short
+    Public Function HLEN(ByRef strData As String) As Short
         Dim i, nLen As Short
         '異常処理
         On Error Resume Next
 
         '変数初期化
         nLen = 0
-        For i = 1 To Len(str_Renamed)
+        For i = 1 To Len(strData)
             ' In a double-byte code page, Asc returns a negative value for a double-byte
             ' character, and such a character counts as two bytes. Single-byte characters count as
             ' one.
-            If Asc(Mid(str_Renamed, i, 1)) < 0 Then
+            If Asc(Mid(strData, i, 1)) < 0 Then
                 nLen = nLen + 2
             Else
                 nLen = nLen + 1
@@ -822,10 +819,10 @@ MyEnd:
 ErrorHandler:
     End Function
 
-    Public Function HMID(ByRef mySTring As String, ByRef intStr As Short, ByRef intLen As Short) As String
+    Public Function HMID(ByRef strData As String, ByRef intStart As Short, ByRef intLen As Short) As String
         ' StrConv with VbStrConv.None leaves the text unchanged, so this acts as Mid with a
         ' 1-based start and a length in characters.
-        HMID = StrConv(Mid(StrConv(mySTring, VbStrConv.None, 0), intStr, intLen), VbStrConv.None, 0)
+        HMID = StrConv(Mid(StrConv(strData, VbStrConv.None, 0), intStart, intLen), VbStrConv.None, 0)
     End Function
 
     '****************************************************************
@@ -834,10 +831,10 @@ ErrorHandler:
     '  返り値  : サイズ(バイト)
     '  備考    :漢字対応
     '****************************************************************
-    Public Function HLenB(ByRef mySTring As String) As Short
+    Public Function HLenB(ByRef strData As String) As Short
         ' Encoding.Default is the system ANSI code page, so in a double-byte code page "AB漢" gives
         ' 4.
-        HLenB = CShort(System.Text.Encoding.Default.GetByteCount(mySTring))
+        HLenB = CShort(System.Text.Encoding.Default.GetByteCount(strData))
     End Function
 
     '*** 求得字符串長度.(這個長度不是字節.)
@@ -948,7 +945,7 @@ MyEnd:
 
     Public Function GetRegBinaryV2(ByVal RootKeyName As Integer, ByVal SubKeyName As String, ByVal ValueName As String, ByRef KeyValue() As Byte) As Integer
         'VERSION WIN32-.NET
-        Dim lngKeyHandle As Microsoft.Win32.RegistryKey : Dim lError As Integer
+        Dim rkey As Microsoft.Win32.RegistryKey : Dim lError As Integer
         '
         ' Open key names as needed:
         ' 
@@ -957,36 +954,36 @@ MyEnd:
         ' A missing key is created under RootKeyName, and a missing value sets KeyValue to Nothing.
         Select Case RootKeyName
             Case HKEY_DYN_DATA '&H80000006
-                lngKeyHandle = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.DynData.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.DynData.CreateSubKey(SubKeyName)
             Case HKEY_CURRENT_CONFIG '&H80000005
-                lngKeyHandle = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.CurrentConfig.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.CurrentConfig.CreateSubKey(SubKeyName)
             Case HKEY_USERS '&H80000003
-                lngKeyHandle = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.Users.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.Users.CreateSubKey(SubKeyName)
             Case HKEY_LOCAL_MACHINE '&H80000002
-                lngKeyHandle = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.LocalMachine.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.LocalMachine.CreateSubKey(SubKeyName)
             Case HKEY_CURRENT_USER '&H80000001
-                lngKeyHandle = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.CurrentUser.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.CurrentUser.CreateSubKey(SubKeyName)
             Case HKEY_CLASSES_ROOT '&H80000000
-                lngKeyHandle = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
-                If lngKeyHandle Is Nothing Then lngKeyHandle = My.Computer.Registry.ClassesRoot.CreateSubKey(SubKeyName)
+                rkey = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
+                If rkey Is Nothing Then rkey = My.Computer.Registry.ClassesRoot.CreateSubKey(SubKeyName)
         End Select
 
-        If lngKeyHandle Is Nothing = False Then
-            KeyValue = CType(lngKeyHandle.GetValue(ValueName, Nothing), Byte())
+        If rkey Is Nothing = False Then
+            KeyValue = CType(rkey.GetValue(ValueName, Nothing), Byte())
         End If
 
-        lngKeyHandle.Close()
+        rkey.Close()
 
         Return 0
 
 MyEnd:
         GetRegBinaryV2 = CInt(Err.Number)
-        If Not lngKeyHandle Is Nothing Then lngKeyHandle.Close()
+        If Not rkey Is Nothing Then rkey.Close()
 
     End Function
 
@@ -1032,35 +1029,35 @@ MyEnd:
     End Function
 
     Public Function SetRegDwordV2(ByVal RootKeyName As Integer, ByVal SubKeyName As String, ByVal ValueName As String, ByVal KeyValue As Integer) As Integer
-        Dim lngKeyHandle As Microsoft.Win32.RegistryKey
+        Dim rkey As Microsoft.Win32.RegistryKey
 
         Select Case RootKeyName
             Case HKEY_DYN_DATA '&H80000006
-                lngKeyHandle = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
             Case HKEY_CURRENT_CONFIG '&H80000005
-                lngKeyHandle = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
             Case HKEY_USERS '&H80000003
-                lngKeyHandle = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
             Case HKEY_LOCAL_MACHINE '&H80000002
-                lngKeyHandle = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
             Case HKEY_CURRENT_USER '&H80000001
-                lngKeyHandle = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
             Case HKEY_CLASSES_ROOT '&H80000000
-                lngKeyHandle = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
         End Select
 
         'Pour Vérifier l'existence d'une clé 
-        If lngKeyHandle Is Nothing Then
+        If rkey Is Nothing Then
             Return -1
         End If
 
-        If lngKeyHandle Is Nothing = False Then
+        If rkey Is Nothing = False Then
             ' This is the only write. The success path returns nothing explicitly, so the result
             ' is the Integer default of 0, while a missing key returns -1.
-            lngKeyHandle.SetValue(ValueName, CType(KeyValue, System.Int32), Microsoft.Win32.RegistryValueKind.DWord)
+            rkey.SetValue(ValueName, CType(KeyValue, System.Int32), Microsoft.Win32.RegistryValueKind.DWord)
         End If
 
-        lngKeyHandle.Close()
+        rkey.Close()
 
     End Function
 
@@ -1113,47 +1110,47 @@ MyEnd:
 
     Public Function GetRegDwordV2(ByVal RootKeyName As Integer, ByVal SubKeyName As String, ByVal ValueName As String, ByRef KeyValue As Integer) As Integer
 
-        Dim lngKeyHandle As Microsoft.Win32.RegistryKey
+        Dim rkey As Microsoft.Win32.RegistryKey
         'Détermine la valeur d'une clé
 
         On Error GoTo MyEnd
 
         Select Case RootKeyName
             Case HKEY_DYN_DATA '&H80000006
-                lngKeyHandle = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.DynData.OpenSubKey(SubKeyName, True)
             Case HKEY_CURRENT_CONFIG '&H80000005
-                lngKeyHandle = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.CurrentConfig.OpenSubKey(SubKeyName, True)
             Case HKEY_USERS '&H80000003
-                lngKeyHandle = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.Users.OpenSubKey(SubKeyName, True)
             Case HKEY_LOCAL_MACHINE '&H80000002
-                lngKeyHandle = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.LocalMachine.OpenSubKey(SubKeyName, True)
             Case HKEY_CURRENT_USER '&H80000001
-                lngKeyHandle = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.CurrentUser.OpenSubKey(SubKeyName, True)
             Case HKEY_CLASSES_ROOT '&H80000000
-                lngKeyHandle = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
+                rkey = My.Computer.Registry.ClassesRoot.OpenSubKey(SubKeyName, True)
         End Select
 
         'Pour Vérifier l'existence d'une clé 
-        If lngKeyHandle Is Nothing Then
+        If rkey Is Nothing Then
             Return -1
 
         End If
 
-        If lngKeyHandle Is Nothing = False Then
+        If rkey Is Nothing = False Then
             ' A missing value gives 0. A string value is parsed by CInt, and text that is not a
             ' number throws; the exception is caught and returned as Err.Number. On success the
             ' function ends without assigning a result, so it returns 0.
-            KeyValue = CInt(lngKeyHandle.GetValue(ValueName, 0))
+            KeyValue = CInt(rkey.GetValue(ValueName, 0))
         End If
 
-        lngKeyHandle.Close()
+        rkey.Close()
 
         Exit Function
 
 MyEnd:
 
         GetRegDwordV2 = CInt(Err.Number)
-        If Not lngKeyHandle Is Nothing Then lngKeyHandle.Close()
+        If Not rkey Is Nothing Then rkey.Close()
 
     End Function
 
