@@ -665,7 +665,7 @@ MyEnd:
         End If
 
         ' When KeyValue is Nothing, no value is written but the function still returns 0.
-        If CStr(KeyValue) Is Nothing = False Then
+        If KeyValue Is Nothing = False Then
             rkey.SetValue(ValueName, KeyValue, Microsoft.Win32.RegistryValueKind.String)
         End If
         rkey.Close()
@@ -791,7 +791,7 @@ MyEnd:
 
 MyEnd:
         KeyValue = ""
-        GetRegStringV2 = CInt(Err.Number)
+        GetRegStringV2 = Err.Number
         If Not rkey Is Nothing Then rkey.Close()
 
     End Function
@@ -982,7 +982,7 @@ MyEnd:
         Return 0
 
 MyEnd:
-        GetRegBinaryV2 = CInt(Err.Number)
+        GetRegBinaryV2 = Err.Number
         If Not rkey Is Nothing Then rkey.Close()
 
     End Function
@@ -1054,7 +1054,7 @@ MyEnd:
         If rkey Is Nothing = False Then
             ' This is the only write. The success path returns nothing explicitly, so the result
             ' is the Integer default of 0, while a missing key returns -1.
-            rkey.SetValue(ValueName, CType(KeyValue, System.Int32), Microsoft.Win32.RegistryValueKind.DWord)
+            rkey.SetValue(ValueName, KeyValue, Microsoft.Win32.RegistryValueKind.DWord)
         End If
 
         rkey.Close()
@@ -1149,7 +1149,7 @@ MyEnd:
 
 MyEnd:
 
-        GetRegDwordV2 = CInt(Err.Number)
+        GetRegDwordV2 = Err.Number
         If Not rkey Is Nothing Then rkey.Close()
 
     End Function
