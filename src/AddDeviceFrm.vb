@@ -44,7 +44,7 @@ Friend Class AddDeviceFrm
                     If mLoadUsbFlag = False Then
                         ' filList.FileName must already point at the selected device's .inf;
                         ' ReadDeviceType sets that selection from cboData(0).
-                        gobjOPOS.mstrDriverClassGUID = ReadDriverClassGUIDU((My.Application.Info.DirectoryPath & "\" & filList.FileName))
+                        gobjOPOS.mstrDriverClassGUID = ReadDriverClassGUIDU(My.Application.Info.DirectoryPath & "\" & filList.FileName)
                         lngNumDev = gobjOPOS.NumberofDevicesV3(gobjOPOS.mstrDriverClassGUID)
                         ' Only 1 to 99 units are listed; a count of 0, or 100 and above, disables
                         ' the unit list and the Add button.
@@ -73,7 +73,7 @@ Friend Class AddDeviceFrm
                     End If
                 ElseIf (cboData(0).Text = "StandardCash" And cboData(1).Text = "StandardCashU") Then
                     If mLoadUsbFlag = False Then
-                        gobjOPOS.mstrDriverClassGUID = ReadDriverClassGUIDU((My.Application.Info.DirectoryPath & "\" & filList.FileName))
+                        gobjOPOS.mstrDriverClassGUID = ReadDriverClassGUIDU(My.Application.Info.DirectoryPath & "\" & filList.FileName)
                         lngNumDev = gobjOPOS.NumberofDevicesV3(gobjOPOS.mstrDriverClassGUID)
                         If lngNumDev <> 0 And lngNumDev < 100 Then
                             cboData(2).Items.Clear()
@@ -258,7 +258,7 @@ Friend Class AddDeviceFrm
 		' index, so that FileName names it even where a file gave no device name.
 		cboData(3).SelectedIndex = cboData(0).SelectedIndex
 		filList.SelectedIndex = filList.Items.IndexOf(Mid(cboData(3).Text, Len(My.Application.Info.DirectoryPath) + 2))
-		iNumDev = ReadCommunicationNumber((My.Application.Info.DirectoryPath & "\" & filList.FileName))
+		iNumDev = ReadCommunicationNumber(My.Application.Info.DirectoryPath & "\" & filList.FileName)
         ' The file-name prefix decides which readers fill the type list; for printers item 0 is
         ' serial, 1 USB and 2 network, and counts above the handled items add nothing.
         If Mid(filList.FileName, 1, 10) = "POSPrinter" Then

@@ -86,7 +86,7 @@ Friend Module modUsbSetup
     ''' Declare passes a ByVal String as ANSI and copies the text back. The caller must pre-fill
     ''' it to PropertyBufferSize characters.
     ''' </summary>
-    Public Declare Function SetupDiGetDeviceRegistryProperty Lib "setupapi.dll" Alias "SetupDiGetDeviceRegistryPropertyA" (ByVal DeviceInfoSet As Integer, ByRef DeviceInfoData As SP_DEVINFO_DATA, ByVal Property_Renamed As DEVICEPROPERTYINDEX, ByRef PropertyRegDataType As REGPROPERTYTYPES, ByVal PropertyBuffer As String, ByVal PropertyBufferSize As Integer, ByRef RequiredSize As Integer) As Boolean
+    Public Declare Function SetupDiGetDeviceRegistryProperty Lib "setupapi.dll" Alias "SetupDiGetDeviceRegistryPropertyA" (ByVal DeviceInfoSet As Integer, ByRef DeviceInfoData As SP_DEVINFO_DATA, ByVal [Property] As DEVICEPROPERTYINDEX, ByRef PropertyRegDataType As REGPROPERTYTYPES, ByVal PropertyBuffer As String, ByVal PropertyBufferSize As Integer, ByRef RequiredSize As Integer) As Boolean
 
     Public Enum REGPROPERTYTYPES
         REG_SZ = 1
@@ -179,7 +179,7 @@ Friend Module modUsbSetup
     Public Structure DeviceStructure
         Dim Result As Integer
         Dim List As Integer
-        Dim Class_Renamed As Guid
+        Dim [Class] As Guid
         Dim Flag As Integer
         Dim Machine As String
     End Structure
